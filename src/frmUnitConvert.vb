@@ -322,43 +322,43 @@ Partial Public Class frmUnitConvert
                         If lstUnitFrm.Text = "Fahrenheit" Or lstUnitFrm.Text = "ºF" Then
                             txtOutput.Text = txtInput.Text
                         ElseIf lstUnitFrm.Text = "Celsius" Or lstUnitFrm.Text = "ºC" Then
-                            txtOutput.Text = (CDbl(Trim(txtInput.Text)) - 32) / 1.8
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8 + 32
                         ElseIf lstUnitFrm.Text = "Rankine" Or lstUnitFrm.Text = "ºR" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) + 459.67
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) - 459.67
                         ElseIf lstUnitFrm.Text = "Kelvin" Or lstUnitFrm.Text = "ºK" Then
-                            txtOutput.Text = (CDbl(Trim(txtInput.Text)) + 459.67) / 1.8
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8 - 459.67
                         End If
                     ElseIf lstUnitTo.Text = "Celsius" Or lstUnitTo.Text = "ºC" Then
                         If lstUnitFrm.Text = "Celsius" Or lstUnitFrm.Text = "ºC" Then
                             txtOutput.Text = txtInput.Text
                         ElseIf lstUnitFrm.Text = "Fahrenheit" Or lstUnitFrm.Text = "ºF" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8 + 32
+                            txtOutput.Text = (CDbl(Trim(txtInput.Text)) - 32) / 1.8
                         ElseIf lstUnitFrm.Text = "Rankine" Or lstUnitFrm.Text = "ºR" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8 + 491.67
+                            txtOutput.Text = (CDbl(Trim(txtInput.Text)) - 491.67) / 1.8
                         ElseIf lstUnitFrm.Text = "Kelvin" Or lstUnitFrm.Text = "ºK" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) + 273.15
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) - 273.15
                         End If
 
                     ElseIf lstUnitTo.Text = "Rankine" Or lstUnitTo.Text = "ºR" Then
                         If lstUnitFrm.Text = "Rankine" Or lstUnitFrm.Text = "ºR" Then
                             txtOutput.Text = Trim(txtInput.Text)
                         ElseIf lstUnitFrm.Text = "Fahrenheit" Or lstUnitFrm.Text = "ºF" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) - 459.67
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) + 459.67
                         ElseIf lstUnitFrm.Text = "Celsius" Or lstUnitFrm.Text = "ºC" Then
-                            txtOutput.Text = (CDbl(Trim(txtInput.Text)) - 491.67) / 1.8
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8 + 491.67
                         ElseIf lstUnitFrm.Text = "Kelvin" Or lstUnitFrm.Text = "ºK" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) / 1.8
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8
                         End If
 
                     ElseIf lstUnitTo.Text = "Kelvin" Or lstUnitTo.Text = "ºK" Then
                         If lstUnitFrm.Text = "Kelvin" Or lstUnitFrm.Text = "ºK" Then
                             txtOutput.Text = Trim(txtInput.Text)
                         ElseIf lstUnitFrm.Text = "Fahrenheit" Or lstUnitFrm.Text = "ºF" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8 - 459.67
+                            txtOutput.Text = (CDbl(Trim(txtInput.Text)) + 459.67) / 1.8
                         ElseIf lstUnitFrm.Text = "Celsius" Or lstUnitFrm.Text = "ºC" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) - 273.15
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) + 273.15
                         ElseIf lstUnitFrm.Text = "Rankine" Or lstUnitFrm.Text = "ºR" Then
-                            txtOutput.Text = CDbl(Trim(txtInput.Text)) * 1.8
+                            txtOutput.Text = CDbl(Trim(txtInput.Text)) / 1.8
                         End If
                     End If
                 Else
@@ -392,9 +392,9 @@ Partial Public Class frmUnitConvert
         Dim da As New InTheHand.Data.Adoce.AdoceDataAdapter("select * from tbProperty", con1)
         Dim ds As New DataSet("tbl_Category")
         da.Fill(ds, "tbl_Category")
-        cbProperty.DataSource = ds.Tables("tbl_Category")
         cbProperty.DisplayMember = "TypeName"
         cbProperty.ValueMember = "PropId".ToString()
+        cbProperty.DataSource = ds.Tables("tbl_Category")
     End Sub
 
     Private Sub frmUnitConvert_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
