@@ -36,7 +36,7 @@ Public Class frmNew
         Dim rs As New InTheHand.AdoceNet.Recordset
         rs.Open("select * from tbUnits", con)
         While rs.EOF = False
-            If CInt(rs.Fields(0).Value) >= id Then id = CInt(rs.Fields(0).Value) + 1
+            id = Math.Max(id, CInt(rs.Fields(0).Value) + 1)
             rs.MoveNext()
         End While
         rs.AddNew()
