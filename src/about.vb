@@ -147,9 +147,9 @@ Public Class MainTest
                 'if I get to this point, everything has checked out, so will drop the whole thing in here
                 'so, check against the max test sizes and put it in the array if everything's ok
                 If m_numTests = MAX_TESTCASES Then
-                    ' Reaching the limit ends the whole constructor, so at most 31 tests are kept
-                    ' and later types are not scanned.
-                    Return
+                    ' Reaching the limit ends the search in this class, so at most 31 tests are
+                    ' kept and later classes add none.
+                    Exit For
                 End If
 
                 m_tests(m_numTests) = New TestInfo()
@@ -190,8 +190,8 @@ Public Class MainTest
             m_tests(index).m_methInfo.Invoke(Me, parms)
         Catch excp As Exception
             ' An exception thrown inside the test arrives wrapped in TargetInvocationException, so
-            ' this message is the wrapper's, not the test's own.
-            m_showLine(String.Format("FAILURE: {0}", excp.Message))
+            ' the innermost exception's message is shown, the failure's own.
+            m_showLine(String.Format("FAILURE: {0}", excp.GetBaseException().Message))
         End Try
 
         'puts a end-of-line marker at the end of this test, so we can see when and where

@@ -410,12 +410,12 @@ Partial Public Class frmUnitConvert
 
     ''' <summary>
     ''' Counts "(" and ")" in valtxt and warns when the totals differ; nesting order is not checked.
-    ''' ExpString holds indexes 0 to 100, so text longer than 101 characters runs past its bounds
-    ''' and throws.
+    ''' ExpString is sized to valtxt, one character an entry.
     ''' </summary>
     Private Sub BracketChecker()
         Dim START1, BRRR As Integer
         ExpLen = Len(valtxt)
+        ReDim ExpString(ExpLen)
         For START1 = 1 To ExpLen
             If Mid(valtxt, START1, 1) = "(" Then OpenBracketsNo = OpenBracketsNo + 1
 

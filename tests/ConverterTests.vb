@@ -188,6 +188,14 @@ Public Class ConverterTests
     End Sub
 
     <Fact>
+    Public Sub AnExpressionLongerThan101CharactersIsCheckedAndShown()
+        Dim expression As String = String.Join("+", Enumerable.Repeat("(2+3)", 20))
+        Dim converter = OpenConverter(expression)
+        Assert.Equal(1, Captions.Count)
+        Assert.Equal(expression, converter.txtInput.Text)
+    End Sub
+
+    <Fact>
     Public Sub ABalancedExpressionGivesNoWarning()
         Dim converter = OpenConverter("(2+3)")
         Assert.Equal(1, Captions.Count)

@@ -32,7 +32,8 @@ Public Class ScreenTests
         Dim lines As New List(Of String)
         Dim tests As New MainTest(AddressOf lines.Add)
         Dim names = Enumerable.Range(0, tests.NumTests).Select(Function(i) tests.GetTestName(i)).ToList()
-        Assert.Equal({"PassingTestProc", "ThrowingTestProc"}, names.OrderBy(Function(n) n))
+        Assert.Equal(31, names.Count)
+        Assert.Equal({"OverloadedTestProcs", "PassingTestProc", "ThrowingTestProc"}, names.Distinct().OrderBy(Function(n) n))
         tests.RunTest(names.IndexOf("PassingTestProc"))
         Assert.Equal({"****Begin PassingTestProc****", "ran", "****End PassingTestProc****", ""}, lines)
     End Sub
@@ -66,4 +67,40 @@ End Class
 Public Class InstanceTestProc
     Public Sub TestProc(ByVal show As MainTest.DisplayLineDelegate)
     End Sub
+End Class
+
+''' <summary>
+''' Thirty TestProcs, which with the two above pass MainTest's limit of 31, so one is left out.
+''' </summary>
+Public Class OverloadedTestProcs
+    Public Shared Sub TestProc(ByVal value As Byte) : End Sub
+    Public Shared Sub TestProc(ByVal value As SByte) : End Sub
+    Public Shared Sub TestProc(ByVal value As Short) : End Sub
+    Public Shared Sub TestProc(ByVal value As UShort) : End Sub
+    Public Shared Sub TestProc(ByVal value As Integer) : End Sub
+    Public Shared Sub TestProc(ByVal value As UInteger) : End Sub
+    Public Shared Sub TestProc(ByVal value As Long) : End Sub
+    Public Shared Sub TestProc(ByVal value As ULong) : End Sub
+    Public Shared Sub TestProc(ByVal value As Single) : End Sub
+    Public Shared Sub TestProc(ByVal value As Double) : End Sub
+    Public Shared Sub TestProc(ByVal value As Decimal) : End Sub
+    Public Shared Sub TestProc(ByVal value As Boolean) : End Sub
+    Public Shared Sub TestProc(ByVal value As Char) : End Sub
+    Public Shared Sub TestProc(ByVal value As String) : End Sub
+    Public Shared Sub TestProc(ByVal value As Date) : End Sub
+    Public Shared Sub TestProc(ByVal values As Byte()) : End Sub
+    Public Shared Sub TestProc(ByVal values As SByte()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Short()) : End Sub
+    Public Shared Sub TestProc(ByVal values As UShort()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Integer()) : End Sub
+    Public Shared Sub TestProc(ByVal values As UInteger()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Long()) : End Sub
+    Public Shared Sub TestProc(ByVal values As ULong()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Single()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Double()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Decimal()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Boolean()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Char()) : End Sub
+    Public Shared Sub TestProc(ByVal values As String()) : End Sub
+    Public Shared Sub TestProc(ByVal values As Date()) : End Sub
 End Class
