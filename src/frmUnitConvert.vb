@@ -48,12 +48,8 @@ Partial Public Class frmUnitConvert
         ' Blank or non-numeric input cancels the swap entirely, so the units stay where they are
         ' too.
         If Len(Trim(txtInput.Text)) = 0 Or Not IsNumeric(txtInput.Text) Then Exit Sub
-        Dim Inst1 As String
-        Dim Inst2 As String
         Dim x As Integer
         Dim y As Integer
-        Inst1 = lstUnitTo.Text
-        Inst2 = lstUnitFrm.Text
         x = lstUnitTo.SelectedIndex
         y = lstUnitFrm.SelectedIndex
         ' Each SelectedIndex assignment raises its list's handler, which clears the output and
@@ -152,13 +148,7 @@ Partial Public Class frmUnitConvert
         ' Non-empty, non-numeric valtxt is treated as an expression and the user is asked whether
         ' to evaluate it.
         If Not IsNumeric(valtxt) And Len(valtxt) > 0 Then
-            Dim i As String
-            i = MsgBox("Do you want to evaluate the expression ?", MsgBoxStyle.YesNo)
-
-            ' The answer was stored as text, so it is converted back before comparing with
-            ' MsgBoxResult.Yes.
-            If CDbl(i) = MsgBoxResult.Yes Then
-                Dim FrmCal As New frmMxCalc()
+            If MsgBox("Do you want to evaluate the expression ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 BracketChecker()
                 ' The expression is shown even when the brackets are unbalanced, because
                 ' BracketChecker only warns.
@@ -393,7 +383,7 @@ Partial Public Class frmUnitConvert
         Dim ds As New DataSet("tbl_Category")
         da.Fill(ds, "tbl_Category")
         cbProperty.DisplayMember = "TypeName"
-        cbProperty.ValueMember = "PropId".ToString()
+        cbProperty.ValueMember = "PropId"
         cbProperty.DataSource = ds.Tables("tbl_Category")
     End Sub
 
