@@ -55,7 +55,7 @@ Partial Public Class frmUnitConvert
         ' Each SelectedIndex assignment raises its list's handler, which clears the output and
         ' recalculates. The first of these runs with only one list changed, and this final call
         ' runs with both set.
-        Call swap1(x, y)
+        Call SwapUnits(x, y)
         Call calc()
     End Sub
 
@@ -63,7 +63,7 @@ Partial Public Class frmUnitConvert
     ''' Indexes are exchanged rather than texts, which relies on both lists holding the same items
     ''' in the same order.
     ''' </summary>
-    Private Sub swap1(ByVal a As Integer, ByVal b As Integer)
+    Private Sub SwapUnits(ByVal a As Integer, ByVal b As Integer)
         lstUnitTo.SelectedIndex = b
         lstUnitFrm.SelectedIndex = a
     End Sub
@@ -140,7 +140,7 @@ Partial Public Class frmUnitConvert
     ''' A second dot makes the text non-numeric, and calc then leaves the output unchanged.
     ''' </summary>
     Private Sub cmdNumPadDot_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNumPadDot.Click
-        txtInput.Text = txtInput.Text + (".")
+        txtInput.Text = txtInput.Text + "."
 
     End Sub
 
@@ -177,14 +177,14 @@ Partial Public Class frmUnitConvert
         Dim fromf As Single
         Dim tof As Single
         Dim ToData As Single
-        Dim temp As String = cbProperty.SelectedValue.ToString
+        Dim propID As String = cbProperty.SelectedValue.ToString
         rec1 = New InTheHand.AdoceNet.Recordset
         rec2 = New InTheHand.AdoceNet.Recordset
         ' Quotes are doubled so a name containing an apostrophe stays inside the SQL string
         ' literal.
-        rec1.Open("select * from tbUnits where UName = '" & Replace(FromIndex, "'", "''") & "'  and  PropID ='" & Replace(SID(temp), "'", "''") & "'", con)
+        rec1.Open("select * from tbUnits where UName = '" & Replace(FromIndex, "'", "''") & "'  and  PropID ='" & Replace(SID(propID), "'", "''") & "'", con)
         fromf = rec1.Fields(2).Value
-        rec2.Open("select * from tbUnits where UName = '" & Replace(ToIndex, "'", "''") & "'  and  PropID ='" & Replace(SID(temp), "'", "''") & "'", con)
+        rec2.Open("select * from tbUnits where UName = '" & Replace(ToIndex, "'", "''") & "'  and  PropID ='" & Replace(SID(propID), "'", "''") & "'", con)
         tof = rec2.Fields(2).Value
         'The conversion itself!
 
@@ -240,9 +240,9 @@ Partial Public Class frmUnitConvert
     ''' </summary>
     Private Sub cbProperty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbProperty.SelectedIndexChanged
 
-        Dim temp As String = cbProperty.SelectedValue.ToString
+        Dim propID As String = cbProperty.SelectedValue.ToString
         rec1 = New InTheHand.AdoceNet.Recordset
-        rec1.Open("select * from tbUnits where PropId= '" & Replace(SID(temp), "'", "''") & "'", con)
+        rec1.Open("select * from tbUnits where PropId= '" & Replace(SID(propID), "'", "''") & "'", con)
 
         lstUnitFrm.Items.Clear()
         lstUnitTo.Items.Clear()
@@ -251,10 +251,10 @@ Partial Public Class frmUnitConvert
         While rec1.EOF = False
 
             'the condition added to vaoid multiple items with same name.but no effecet in combo. bcos it take only one item
-            If rec1.Fields(4).Value() = "0" Then
-                ' Both lists get identical items in identical order, which swap1 depends on.
-                lstUnitFrm.Items.Add((rec1.Fields(1).Value))
-                lstUnitTo.Items.Add((rec1.Fields(1).Value))
+            If rec1.Fields(4).Value = "0" Then
+                ' Both lists get identical items in identical order, which SwapUnits depends on.
+                lstUnitFrm.Items.Add(rec1.Fields(1).Value)
+                lstUnitTo.Items.Add(rec1.Fields(1).Value)
             End If
 
             rec1.MoveNext()
@@ -269,7 +269,7 @@ Partial Public Class frmUnitConvert
         ' unit lists are already filled by then.
         Try
             rec2 = New InTheHand.AdoceNet.Recordset
-            rec2.Open("select * from ConstUnitConverter where PropId= '" & Replace(SID(temp), "'", "''") & "'", con)
+            rec2.Open("select * from ConstUnitConverter where PropId= '" & Replace(SID(propID), "'", "''") & "'", con)
             While rec2.EOF = False
                 cbConstant.Items.Add(rec2.Fields(1).Value)
                 rec2.MoveNext()
@@ -300,12 +300,12 @@ Partial Public Class frmUnitConvert
         ' Any failure is swallowed here, such as no property selected, non-numeric input or a
         ' missing unit row. txtOutput then keeps whatever it held.
         Try
-            Dim temp As String = cbProperty.SelectedValue.ToString
+            Dim propID As String = cbProperty.SelectedValue.ToString
             ' Nothing is computed until both units are chosen and some input is typed.
             If Len(lstUnitFrm.SelectedItem) > 0 And Len(lstUnitTo.SelectedItem) > 0 And Len(txtInput.Text) > 0 Then
                 ' These IDs take the fixed formulas below instead of table factors. The test uses
                 ' the raw ID, not the SID-mapped one.
-                If temp = "1021" Or temp = "1015" Or temp = "1017" Or temp = "1020" Then
+                If propID = "1021" Or propID = "1015" Or propID = "1017" Or propID = "1020" Then
                     ' Branches go by target unit first, then source, and accept either the name or
                     ' the symbol. A pair matching no branch leaves txtOutput unchanged.
                     If lstUnitTo.Text = "Fahrenheit" Or lstUnitTo.Text = "ºF" Then
@@ -403,24 +403,24 @@ Partial Public Class frmUnitConvert
     ''' ExpString is sized to valtxt, one character an entry.
     ''' </summary>
     Private Sub BracketChecker()
-        Dim START1, BRRR As Integer
+        Dim charPos, entry As Integer
         ExpLen = Len(valtxt)
         ReDim ExpString(ExpLen)
-        For START1 = 1 To ExpLen
-            If Mid(valtxt, START1, 1) = "(" Then OpenBracketsNo = OpenBracketsNo + 1
+        For charPos = 1 To ExpLen
+            If Mid(valtxt, charPos, 1) = "(" Then OpenBracketsNo = OpenBracketsNo + 1
 
-        Next START1
-        For START1 = 1 To ExpLen
+        Next charPos
+        For charPos = 1 To ExpLen
 
-            If Mid(valtxt, START1, 1) = ")" Then CloseBracketsNo = CloseBracketsNo + 1
+            If Mid(valtxt, charPos, 1) = ")" Then CloseBracketsNo = CloseBracketsNo + 1
 
-        Next START1
+        Next charPos
 
-        START1 = 1 : BRRR = 0
-        While START1 <= ExpLen
-            ExpString(BRRR) = Mid(valtxt, START1, 1)
-            START1 = START1 + 1
-            BRRR = BRRR + 1
+        charPos = 1 : entry = 0
+        While charPos <= ExpLen
+            ExpString(entry) = Mid(valtxt, charPos, 1)
+            charPos = charPos + 1
+            entry = entry + 1
         End While
 
         ' Both directions show the same message.
